@@ -389,7 +389,7 @@ Public Class main_form
         ' Overwrites the file it was read from, using the same code page 1250 so Polish characters
         ' round-trip.
         My.Computer.FileSystem.WriteAllText(key_value & acad_pgp_filename, acadpgp_to_save, False, System.Text.Encoding.GetEncoding(1250))
-        MessageBox.Show("Ustawienia pomyślnie zapisano do pliku: " & vbNewLine & key_value & "acad.pgp                " & _
+        MessageBox.Show("Ustawienia pomyślnie zapisano do pliku: " & vbNewLine & key_value & acad_pgp_filename & "                " & _
         vbNewLine & vbNewLine & "Aby ustawienia zaczęły działać uruchom ponownie AutoCADa." & vbNewLine & vbNewLine & "(W pełnych AutoCADach wystarczy w linii poleceń wpisać: 'RE-INIT 16'", "MadziCAD", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Me.Close()
 
