@@ -1,7 +1,5 @@
 ' The CAD program's side of each test: the registry chain that main_form's Load follows, pointed at
 ' a scratch folder, and the message boxes the form shows, closed and their text kept.
-Imports Microsoft.Win32
-
 Module Cad
     Public ReadOnly Cp1250 As Encoding = Encoding.GetEncoding(1250)
 
