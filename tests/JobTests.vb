@@ -6,7 +6,7 @@ Public Class JobTests
     Sub Start_ShowsTheWindowWithTheSampleLoadedAndTheHelp()
         Dim support As String = NewSupportFolder()
         Using sample As New StreamReader(GetType(JobTests).Assembly.GetManifestResourceStream("acad.pgp"))
-            File.WriteAllText(Path.Combine(support, "acad.pgp"), sample.ReadToEnd().Replace(vbLf, vbCrLf), Cp1250)
+            WritePgp(support, "acad.pgp", sample.ReadToEnd().TrimEnd(ChrW(10)).Split(ChrW(10)))
         End Using
         Dim tabs() As String = Nothing, aliases() As String = Nothing, help As String = Nothing, addOns As Integer, picture As Boolean
         Using timer As New Timer With {.Interval = 50}
@@ -75,10 +75,11 @@ Public Class JobTests
         WritePgp(support, "aclt.pgp", header.Concat({";  komentarz", "L,  *LINE", "CO,  *COPY", "E,  *ERASE",
                  ";;***", ";;SKROTY DO MADZICADA", ";;***", "ZW, *ZOOM_WSZYSTKO", "ZO, *ZOOM_OKNO"}).ToArray())
         Dim form As main_form = Open()
-        Find(Of DataGridView)(form, "DataGridView1").Item(0, 0).Value = "LL"
-        Find(Of DataGridView)(form, "DataGridView1").Item(0, 1).Value = ""
-        Find(Of DataGridView)(form, "DataGridView2").Item(0, 42).Value = "Z1"
-        Find(Of DataGridView)(form, "DataGridView2").Item(0, 43).Value = ""
+        Dim aliases As DataGridView = Find(Of DataGridView)(form, "DataGridView1"), addOns As DataGridView = Find(Of DataGridView)(form, "DataGridView2")
+        aliases.Item(0, 0).Value = "LL"
+        aliases.Item(0, 1).Value = ""
+        addOns.Item(0, 42).Value = "Z1"
+        addOns.Item(0, 43).Value = ""
         Using boxes As New MessageBoxes
             Find(Of Button)(form, "zapisz_button").PerformClick()
             Assert.Single(boxes.Seen)
