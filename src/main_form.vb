@@ -67,8 +67,8 @@ Public Class main_form
         counter = 0
         For Each shortcut As String In acad_shortcuts
             ' counter advances only for added rows, so it stays the index of the next empty grid
-            ' row.
-            If shortcut.StartsWith(";") Or shortcut = "" Then
+            ' row. Lines are tested trimmed, so indented comments and blank lines are skipped too.
+            If Trim(shortcut).StartsWith(";") Or Trim(shortcut) = "" Then
                 counter = counter
             Else
                 ' A line like "L,  *LINE" gives alias "L" and command "LINE" after dropping the
@@ -293,7 +293,7 @@ Public Class main_form
             madzicad_shortcuts(1) = ""
             counter = 0
             For Each shortcut As String In madzicad_shortcuts
-                If shortcut = "" Then
+                If Trim(shortcut) = "" Then
                     counter = counter
                 Else
                     temp = Split(shortcut, ",")
@@ -304,9 +304,9 @@ Public Class main_form
                     End If
                     test = False
                     counter2 = -1
-                    ' Every command named in the add-on section must appear in column 2, because
-                    ' the loop ends only on a match.
-                    While test = False
+                    ' The loop ends on a match or at the last row, so a command that column 2
+                    ' lacks gets no alias.
+                    While test = False And counter2 < DataGridView2.RowCount - 1
                         counter2 = counter2 + 1
                         If Trim(Replace(temp(1), "*", "")) = DataGridView2.Item(2, counter2).Value Then
                             DataGridView2.Item(0, counter2).Value = temp(0)

@@ -34,14 +34,16 @@ Public Class JobTests
 
     <Fact>
     Sub Load_ShowsUserAliasesAndAddOnAliases()
-        WritePgp(NewSupportFolder(), "acad.pgp", ";  header", "A,  *ARC", Markers(0), ";  between", Markers(2), ";  comment", "",
-                 "L,         *LINE", "CO,        *COPY", ";;***", ";;SKROTY DO MADZICADA", ";;***", "ZW, *ZOOM_WSZYSTKO", ";, *ZOOM_OKNO")
+        ' Blank lines with spaces, an indented comment and a command that the add-on table lacks are skipped.
+        WritePgp(NewSupportFolder(), "acad.pgp", ";  header", "A,  *ARC", Markers(0), ";  between", Markers(2), ";  comment", "", "   ", "  ; indented",
+                 "L,         *LINE", "CO,        *COPY", ";;***", ";;SKROTY DO MADZICADA", ";;***", "ZW, *ZOOM_WSZYSTKO", ";, *ZOOM_OKNO", "QQ, *NIEZNANE", "  ")
         Using form As main_form = Open()
             Assert.Equal({"L=LINE", "CO=COPY"}, Pairs(form))
             Dim addOns As DataGridView = Find(Of DataGridView)(form, "DataGridView2")
             Assert.Equal(97, Column(addOns, 2).Length)
             Assert.Equal({Nothing, "ZW", ""}, Column(addOns, 0).Skip(41).Take(3))
             Assert.Equal({"ZOOM_WSZYSTKO", "Zoom wszystko"}, {addOns.Item(2, 42).Value, addOns.Item(1, 42).Value})
+            Assert.DoesNotContain("QQ", Column(addOns, 0))
         End Using
     End Sub
 
