@@ -173,7 +173,6 @@ Public Class main_form
         opisy_funkcji(0, 90) = "ZAPAMIETAJ_BAZE_WSPOLRZEDNYCH_NR_1"
         opisy_funkcji(0, 91) = "ZAPAMIETAJ_BAZE_WSPOLRZEDNYCH_NR_2"
         opisy_funkcji(0, 92) = "ZAPAMIETAJ_BAZE_WSPOLRZEDNYCH_NR_3"
-        opisy_funkcji(0, 92) = "ZAPAMIETAJ_BAZE_WSPOLRZEDNYCH_NR_3"
         opisy_funkcji(0, 93) = "MADZICAD_MASSPROP"
         opisy_funkcji(0, 94) = "SZYBKI_OBROT_Z_KOPIOWANIEM"
         opisy_funkcji(0, 95) = "MADZICAD_SKARPA_Z_KRAWEDZI"
